@@ -20,7 +20,7 @@ Public Class StartTests
             Assert.False(f.SingleMeter4.Visible)
             Assert.Equal("(3 Devices)", f.cboDevices.Text)
             Assert.Equal("2", f.cboHoles.Text)
-            Assert.Matches("^K-Console v\d+\.\d+\.\d+", f.Text)
+            Assert.Matches("^K-Console v\d+\.\d+\.\d+$", f.Text)
             Assert.Equal("STATION12", f.SingleMeter12.txtTeamName.Text)
         End Using
     End Sub

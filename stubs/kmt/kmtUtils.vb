@@ -118,8 +118,11 @@ Public Module kmtUtils
         Return AppDomain.CurrentDomain.BaseDirectory.TrimEnd(Path.DirectorySeparatorChar)
     End Function
 
+    ''' <summary>
+    ''' The product version without the build metadata that the SDK appends after "+".
+    ''' </summary>
     Public Function GetAppVer() As String
-        Return Application.ProductVersion
+        Return Application.ProductVersion.Split("+"c)(0)
     End Function
 
     ''' <summary>
