@@ -87,13 +87,14 @@ Public Class frmMainLeader
   End Function
 
   ''' <summary>
-  ''' When the log is missing, the list keeps its previous items. Each item is the stroke field, a
-  ''' space, the "|" field and "m".
+  ''' When the log is missing, the list is left empty. Each item is the stroke field, a space, the
+  ''' "|" field and "m".
   ''' </summary>
   Private Function RefreshBoard(sBoardToShow As String) As String
 
     Dim sDailyDir As String = mkLogName(sBoardToShow)
     If Not File.Exists(sDailyDir) Then
+      cboLeaderBoard.Items.Clear()
       Return ""
     End If
 
@@ -180,7 +181,8 @@ Public Class frmMainLeader
       ' Feet + inches
       dDist *= 3.28084 ' meter to feet
       Dim iFeet As Double = Math.Floor(dDist)
-      Dim iInch As Double = (dDist - iFeet) * 12
+      Dim iInch As Double = Math.Round((dDist - iFeet) * 12, MidpointRounding.AwayFromZero)
+      If iInch = 12 Then iFeet += 1 : iInch = 0
       Return iFeet.ToString("0") + "'" + iInch.ToString("0") + """"
     End If
   End Function
@@ -242,9 +244,9 @@ Public Class frmMainLeader
       Dim dDist As Double = ToDouble(sDist)
       ' The name is all text before the last space, which is the stroke field.
       Dim sName As String = s.Substring(0, sStroke)
-      sXML += "    <NAME>" + sName + "</NAME>" + Environment.NewLine
+      sXML += "    <NAME>" + System.Security.SecurityElement.Escape(sName) + "</NAME>" + Environment.NewLine
       sXML += "    <DRIVE>" + NiceDist(dDist) + "</DRIVE>" + Environment.NewLine
-      sXML += "    <FLAG>" + FindFlag(sName) + "</FLAG>" + Environment.NewLine
+      sXML += "    <FLAG>" + System.Security.SecurityElement.Escape(FindFlag(sName)) + "</FLAG>" + Environment.NewLine
       sXML += "   </PLAYER" + (i + 1).ToString + ">" + Environment.NewLine
     Next
     sXML += "  </" + sBoardToShow.ToUpper() + ">" + Environment.NewLine

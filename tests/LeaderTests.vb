@@ -50,7 +50,6 @@ Public Class LeaderTests
             f.Show()
             Dim sLog As String = sDir & "/DailyShots/SingleTS1.TXT"
             File.WriteAllLines(sLog, {Shot("A", 300), Shot("B", 200), Shot("C", 100, "V0")})
-            File.WriteAllLines(sDir & "/DailyShots/SingleTS1W.TXT", {Shot("W", 120)})
             MouseClickOn(f.panelMens)
             Assert.True(f.panelLeader.Visible)
             Assert.Equal({"A 300.000m", "B 200.000m", "C 100.000m"}, f.cboLeaderBoard.Items.Cast(Of String))
@@ -62,7 +61,9 @@ Public Class LeaderTests
             Assert.Equal({",V0,", ",V1,", ",V1,"}, File.ReadAllLines(sLog).Select(Function(s) s.Substring(15, 4)))
             ClickOn(f.btnXML)
             Assert.Equal({"B 219 ", "C 109 "}, Leaders(File.ReadAllText(sDir & "/LeaderBoard.XML"), "DRIVESMEN"))
+            Assert.Empty(Leaders(File.ReadAllText(sDir & "/LeaderBoard.XML"), "DRIVESWOMEN"))
             Assert.Equal({"B 200.000m", "C 100.000m"}, f.lstLeaders.Items.Cast(Of String))
+            File.WriteAllLines(sDir & "/DailyShots/SingleTS1W.TXT", {Shot("W", 120)})
             MouseClickOn(f.panelWomen)
             Assert.Equal({"W 120.000m"}, f.cboLeaderBoard.Items.Cast(Of String))
         End Using
