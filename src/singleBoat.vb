@@ -282,7 +282,7 @@ Public Class singleBoat
 
         ' A "Q" as the second character selects the comma-separated form, which needs at least six
         ' fields: field 1 is bearing, field 2 is speed and field 3 is a unit letter.
-        If sNMEA.Substring(1, 1) = "Q" Then
+        If sNMEA.Length > 1 AndAlso sNMEA.Substring(1, 1) = "Q" Then
             Dim sRecords() As String = sNMEA.Split(New String() {","}, StringSplitOptions.None)
             If sRecords.Count <= 5 Then Exit Sub
             dSpeed = kmtUtils.ToDouble(sRecords(2))
@@ -461,7 +461,7 @@ Public Class singleBoat
         Dim dTotN As Double = 0
         For Each sLine As String In sLines
             Dim sRecord() As String = sLine.Split(New Char() {","}, StringSplitOptions.None)
-            If sRecord.Count() < 4 Then Continue For 'Ill-formed line
+            If sRecord.Count() < 5 Then Continue For 'Ill-formed line
             Dim iRecordPeriod As Integer = kmtUtils.ToInt(sRecord(0))
             Dim dRecordSpeed As Double = kmtUtils.ToDouble(sRecord(3))
             Dim dRecordBrg As Double = kmtUtils.ToDouble(sRecord(4))
@@ -491,32 +491,33 @@ Public Class singleBoat
         If Not File.Exists(sInfile) Then Return 0
         Dim asLines() As String = File.ReadAllLines(sInfile)
         Dim sOutFile As String = sHistoryFolder & "\WindHistory-" & txtTeamName.Text & "-" & sDate & ".XML"
-        Dim sw As StreamWriter = New StreamWriter(sOutFile)
-        Dim iCount = 0
+        Using sw As StreamWriter = New StreamWriter(sOutFile)
+            Dim iCount = 0
 
-        sw.WriteLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
-        sw.WriteLine("<PINPOINT>")
-        sw.WriteLine("  <" & txtTeamName.Text & ">")
-        Dim iPeriod As Integer
-        For iPeriod = 0 To 23
-            Dim dTotSpeed As Double = 0
-            Dim dTotBrg As Double = 0
-            If CalcAveragesforPeriod(asLines, iPeriod, dTotSpeed, dTotBrg) > 0 Then
-                Dim sPeriod As String = iPeriod.ToString() & "-" & (iPeriod + 1).ToString
-                Dim sLine As String = ""
-                sLine &= "    <" & sPeriod & ">" & Environment.NewLine
-                sLine &= "      <AVGSPEED>" & dTotSpeed.ToString("0") & "</AVGSPEED>" & Environment.NewLine
-                sLine &= "      <AVGDIRECTION>" & dTotBrg.ToString("0") & "</AVGDIRECTION>" & Environment.NewLine
-                sLine &= "    </" & sPeriod & ">"
-                sw.WriteLine(sLine)
-                iCount += 1
-            End If
-        Next
-        sMsg &= txtTeamName.Text & ":" & iCount & "hrly Summaries produced" & Environment.NewLine
-        sw.WriteLine("  </" & txtTeamName.Text & ">")
-        sw.WriteLine("</PINPOINT>")
-        sw.Close()
-        Return iCount
+            sw.WriteLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
+            sw.WriteLine("<PINPOINT>")
+            sw.WriteLine("  <" & txtTeamName.Text & ">")
+            Dim iPeriod As Integer
+            For iPeriod = 0 To 23
+                Dim dTotSpeed As Double = 0
+                Dim dTotBrg As Double = 0
+                If CalcAveragesforPeriod(asLines, iPeriod, dTotSpeed, dTotBrg) > 0 Then
+                    Dim sPeriod As String = "HOUR" & iPeriod.ToString() & "-" & (iPeriod + 1).ToString
+                    Dim sLine As String = ""
+                    sLine &= "    <" & sPeriod & ">" & Environment.NewLine
+                    sLine &= "      <AVGSPEED>" & dTotSpeed.ToString("0") & "</AVGSPEED>" & Environment.NewLine
+                    sLine &= "      <AVGDIRECTION>" & dTotBrg.ToString("0") & "</AVGDIRECTION>" & Environment.NewLine
+                    sLine &= "    </" & sPeriod & ">"
+                    sw.WriteLine(sLine)
+                    iCount += 1
+                End If
+            Next
+            sMsg &= txtTeamName.Text & ":" & iCount & "hrly Summaries produced" & Environment.NewLine
+            sw.WriteLine("  </" & txtTeamName.Text & ">")
+            sw.WriteLine("</PINPOINT>")
+            sw.Close()
+            Return iCount
+        End Using
     End Function
 
     ''' <summary>
@@ -530,7 +531,7 @@ Public Class singleBoat
         Dim dTotN As Double = 0
         For Each sLine As String In sLines
             Dim sRecord() As String = sLine.Split(New Char() {","}, StringSplitOptions.None)
-            If sRecord.Count() < 4 Then Continue For 'Ill-formed line
+            If sRecord.Count() < 5 Then Continue For 'Ill-formed line
             Dim iRecordHour As Integer = kmtUtils.ToInt(sRecord(0))
             Dim iRecordMins As Integer = kmtUtils.ToInt(sRecord(1))
             ' Each logged line is a one-minute average, so it is placed at second 30 of its
@@ -566,34 +567,35 @@ Public Class singleBoat
         If Not File.Exists(sInfile) Then Return 0
         Dim asLines() As String = File.ReadAllLines(sInfile)
         Dim sOutFile As String = sHistoryFolder & "\WindIntantHistory-" & txtTeamName.Text & "-" & sDate & ".XML"
-        Dim sw As StreamWriter = New StreamWriter(sOutFile)
-        Dim iCount As Integer = 0
+        Using sw As StreamWriter = New StreamWriter(sOutFile)
+            Dim iCount As Integer = 0
 
-        sw.WriteLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
-        sw.WriteLine("<PINPOINT>")
-        sw.WriteLine("  <" & txtTeamName.Text & ">")
+            sw.WriteLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
+            sw.WriteLine("<PINPOINT>")
+            sw.WriteLine("  <" & txtTeamName.Text & ">")
 
-        Dim dtNow As DateTime = DateTime.Now
-        Dim dTotSpeed As Double = 0
-        Dim dTotBrg As Double = 0
-        iCount = CalcAveragesforSpecificPeriod(asLines, dtNow, iMins, dTotSpeed, dTotBrg)
-        If iCount > 0 Then
-            Dim sPeriod As String = kmtUtils.StandardDate(dtNow, True)
-            Dim sLine As String = ""
-            sLine &= "    <" & sPeriod & ">" & Environment.NewLine
-            sLine &= "      <MINS>" & iMins.ToString("0") & "</MINS>" & Environment.NewLine
-            sLine &= "      <AVGSPEED>" & dTotSpeed.ToString("0") & "</AVGSPEED>" & Environment.NewLine
-            sLine &= "      <AVGDIRECTION>" & dTotBrg.ToString("0") & "</AVGDIRECTION>" & Environment.NewLine
-            sLine &= "    </" & sPeriod & ">"
-            sw.WriteLine(sLine)
-            ' iCount is the number of minute lines averaged, hence "mins".
-            sMsg &= txtTeamName.Text & " : " & dTotSpeed.ToString("0") & "mph at " & dTotBrg.ToString("0") & "degs Averaged:" & iCount & "mins" & Environment.NewLine
-        End If
+            Dim dtNow As DateTime = DateTime.Now
+            Dim dTotSpeed As Double = 0
+            Dim dTotBrg As Double = 0
+            iCount = CalcAveragesforSpecificPeriod(asLines, dtNow, iMins, dTotSpeed, dTotBrg)
+            If iCount > 0 Then
+                Dim sPeriod As String = "TIME" & kmtUtils.StandardDate(dtNow, True)
+                Dim sLine As String = ""
+                sLine &= "    <" & sPeriod & ">" & Environment.NewLine
+                sLine &= "      <MINS>" & iMins.ToString("0") & "</MINS>" & Environment.NewLine
+                sLine &= "      <AVGSPEED>" & dTotSpeed.ToString("0") & "</AVGSPEED>" & Environment.NewLine
+                sLine &= "      <AVGDIRECTION>" & dTotBrg.ToString("0") & "</AVGDIRECTION>" & Environment.NewLine
+                sLine &= "    </" & sPeriod & ">"
+                sw.WriteLine(sLine)
+                ' iCount is the number of minute lines averaged, hence "mins".
+                sMsg &= txtTeamName.Text & " : " & dTotSpeed.ToString("0") & "mph at " & dTotBrg.ToString("0") & "degs Averaged:" & iCount & "mins" & Environment.NewLine
+            End If
 
-        sw.WriteLine("  </" & txtTeamName.Text & ">")
-        sw.WriteLine("</PINPOINT>")
-        sw.Close()
-        Return iCount
+            sw.WriteLine("  </" & txtTeamName.Text & ">")
+            sw.WriteLine("</PINPOINT>")
+            sw.Close()
+            Return iCount
+        End Using
     End Function
 
     Private Sub lblMaxSpd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMaxSpd.Click

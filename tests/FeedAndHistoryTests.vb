@@ -39,13 +39,13 @@ Public Class FeedAndHistoryTests
         Dim sDir As String = Fresh()
         Using f As New frmMain
             f.Show()
-            File.WriteAllLines(sDir & "/DailyLogs/STATION1-01Jan2026.TXT", {"9,5,10,10.00,350", "9,6,10,20.00,30", "bad", "10,1,5,6.00,90"})
+            File.WriteAllLines(sDir & "/DailyLogs/STATION1-01Jan2026.TXT", {"9,5,10,10.00,350", "9,6,10,20.00,30", "bad", "9,7,10,30.00", "10,1,5,6.00,90"})
             f.txtHistoryDate.Text = "01Jan2026"
             Assert.Equal({"STATION1:2hrly Summaries produced" & Environment.NewLine}, Answering("", Sub() ClickOn(f.panelGen)))
         End Using
         Assert.Equal({"<?xml version=""1.0"" encoding=""UTF-8""?>", "<PINPOINT>", "  <STATION1>",
-                      "    <9-10>", "      <AVGSPEED>15</AVGSPEED>", "      <AVGDIRECTION>10</AVGDIRECTION>", "    </9-10>",
-                      "    <10-11>", "      <AVGSPEED>6</AVGSPEED>", "      <AVGDIRECTION>90</AVGDIRECTION>", "    </10-11>",
+                      "    <HOUR9-10>", "      <AVGSPEED>15</AVGSPEED>", "      <AVGDIRECTION>10</AVGDIRECTION>", "    </HOUR9-10>",
+                      "    <HOUR10-11>", "      <AVGSPEED>6</AVGSPEED>", "      <AVGDIRECTION>90</AVGDIRECTION>", "    </HOUR10-11>",
                       "  </STATION1>", "</PINPOINT>"},
                      File.ReadAllLines(sDir & "/WindHistory-STATION1-01Jan2026.XML"))
     End Sub
@@ -59,10 +59,11 @@ Public Class FeedAndHistoryTests
             f.Show()
             Assert.Equal("Gen 5min History", f.Label16.Text)
             Dim sDate As String = f.txtHistoryDate.Text
-            File.WriteAllLines(sDir & "/DailyLogs/STATION1-" & sDate & ".TXT", {Line(10, "3,99.00,270"), Line(3, "3,20.00,100"), Line(1, "3,10.00,80")})
+            File.WriteAllLines(sDir & "/DailyLogs/STATION1-" & sDate & ".TXT", {Line(10, "3,99.00,270"), Line(3, "3,20.00,100"), Line(2, "3,30.00"), Line(1, "3,10.00,80")})
             Assert.Equal({"STATION1 : 15mph at 90degs Averaged:2mins" & Environment.NewLine}, Answering("", Sub() ClickOn(f.Panel1)))
             Dim sXML As String = File.ReadAllText(sDir & "/WindIntantHistory-STATION1-" & sDate & ".XML")
             Assert.Contains("<MINS>5</MINS>" & vbLf & "      <AVGSPEED>15</AVGSPEED>" & vbLf & "      <AVGDIRECTION>90</AVGDIRECTION>", sXML)
+            Assert.Equal("15", XDocument.Parse(sXML).Descendants("AVGSPEED").Single().Value)
         End Using
     End Sub
 
