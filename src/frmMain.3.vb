@@ -197,10 +197,13 @@ Partial Public Class frmMain
             ' 20-pixel-high panel, light 1 starts at x=20 and light 12 at x=240, each 18 pixels
             ' wide, so all twelve need a panel about 13 heights wide.
             Dim r As New Rectangle(i * iSquareX, 0, iSquareX - 2, iSquareY - 2)
-            g.FillEllipse(New SolidBrush(bg), r)
+            Using br As New SolidBrush(bg)
+                g.FillEllipse(br, r)
+            End Using
         Next
         g.Dispose()
         e.Graphics.DrawImage(b, New Point(0, 0))
+        b.Dispose()
     End Sub
 
     Private Sub panelListen_Click(sender As Object, e As EventArgs) Handles panelListen.Click

@@ -194,7 +194,7 @@ Partial Class singleBoat
         Me.txtDirSuffix.Name = "txtDirSuffix"
         Me.txtDirSuffix.Size = New System.Drawing.Size(81, 24)
         Me.txtDirSuffix.TabIndex = 21
-        Me.txtDirSuffix.Text = "MPH"
+        Me.txtDirSuffix.Text = "°"
         '
         'NMEA
         '

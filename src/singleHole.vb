@@ -360,8 +360,8 @@ Public Class singleHole
         sXML = sXML & "    <DIRECTION>" & _dWindBrg.ToString("0") & sCheckChar & "</DIRECTION>" & Environment.NewLine
         sXML = sXML & "    <OFFSETEDDIRECTION>" & iOdir.ToString & sCheckChar & "</OFFSETEDDIRECTION>" & Environment.NewLine
         sXML = sXML & "    <IMAGECELL>" & sOdir & "</IMAGECELL>" & Environment.NewLine
-        sXML = sXML & "    <HOLENUMBER>" & txtHoleName.Text & "</HOLENUMBER>" & Environment.NewLine
-        sXML = sXML & "    <HOLESUFFIX>" & txtHoleSuffix.Text & "</HOLESUFFIX>" & Environment.NewLine
+        sXML = sXML & "    <HOLENUMBER>" & System.Security.SecurityElement.Escape(txtHoleName.Text) & "</HOLENUMBER>" & Environment.NewLine
+        sXML = sXML & "    <HOLESUFFIX>" & System.Security.SecurityElement.Escape(txtHoleSuffix.Text) & "</HOLESUFFIX>" & Environment.NewLine
 
         sXML = sXML & sRelYardsFB
 
