@@ -10,14 +10,14 @@ Partial Public Class frmMain
     ''' </summary>
     Dim _iTimeSinceRefresh As Integer = 0
     ''' <summary>
-    ''' Stays Black until ConfigureWindBirectionButtons samples an arrow image. Black is the "not
+    ''' Stays Black until ConfigureWindDirectionButtons samples an arrow image. Black is the "not
     ''' set" marker, so a real black highlight cannot be stored.
     ''' </summary>
     Dim _colHighlightColor As Color = Color.Black
     ''' <summary>
     ''' Indexed by the device number reported in eStatusChange. The bound 32 allows indices 0..32.
     ''' </summary>
-    Dim _iStatusLights(32) As Color
+    Dim _colStatusLights(32) As Color
     Dim _bRefreshPanel As Boolean = False
     ''' <summary>
     ''' Hole number 1..6, matching HoleA..HoleF. Only this hole's XML is appended to the feed.
@@ -222,20 +222,20 @@ Partial Public Class frmMain
 
         ' Daily logs go in a DailyLogs folder beside the PinPoint file. For example,
         ' "D:\feed\PinPoint-Wind.xml" gives "D:\feed\DailyLogs".
-        Dim sLogFoderName As String = Path.GetDirectoryName(Me.txtXML.Text) & "\DailyLogs"
+        Dim sLogFolderName As String = Path.GetDirectoryName(Me.txtXML.Text) & "\DailyLogs"
 
-        SingleMeter1.myInit(1, sLogFoderName)
-        SingleMeter2.myInit(2, sLogFoderName)
-        SingleMeter3.myInit(3, sLogFoderName)
-        SingleMeter4.myInit(4, sLogFoderName)
-        SingleMeter5.myInit(5, sLogFoderName)
-        SingleMeter6.myInit(6, sLogFoderName)
-        SingleMeter7.myInit(7, sLogFoderName)
-        SingleMeter8.myInit(8, sLogFoderName)
-        SingleMeter9.myInit(9, sLogFoderName)
-        SingleMeter10.myInit(10, sLogFoderName)
-        SingleMeter11.myInit(11, sLogFoderName)
-        SingleMeter12.myInit(12, sLogFoderName)
+        SingleMeter1.myInit(1, sLogFolderName)
+        SingleMeter2.myInit(2, sLogFolderName)
+        SingleMeter3.myInit(3, sLogFolderName)
+        SingleMeter4.myInit(4, sLogFolderName)
+        SingleMeter5.myInit(5, sLogFolderName)
+        SingleMeter6.myInit(6, sLogFolderName)
+        SingleMeter7.myInit(7, sLogFolderName)
+        SingleMeter8.myInit(8, sLogFolderName)
+        SingleMeter9.myInit(9, sLogFolderName)
+        SingleMeter10.myInit(10, sLogFolderName)
+        SingleMeter11.myInit(11, sLogFolderName)
+        SingleMeter12.myInit(12, sLogFolderName)
 
         Me.txtHistoryDate.Text = kmtUtils.ShortReadableDate(System.DateTime.Now)
 
@@ -251,7 +251,7 @@ Partial Public Class frmMain
         ' Entries 0..30 start grey, and the rest keep the default Color value until a status event
         ' sets them.
         For s As Integer = 0 To 30
-            _iStatusLights(s) = Color.LightGray
+            _colStatusLights(s) = Color.LightGray
         Next
 
 
@@ -275,7 +275,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub ConfigureWindBirectionButtons()
+    Private Sub ConfigureWindDirectionButtons()
 
         ' Fits 18 buttons with 2px gaps into panelMain. A height of 400 gives (396 / 18) - 2 =
         ' 20px buttons on a 22px step.
@@ -530,7 +530,7 @@ Partial Public Class frmMain
     ''' An INTERVAL of 0 or less writes PinPoint on every tick, because the counter is already 1
     ''' when it is compared.
     ''' </summary>
-    Private Sub TimerStart_Tick(sender As Object, e As EventArgs) Handles TimerXML.Tick
+    Private Sub TimerXML_Tick(sender As Object, e As EventArgs) Handles TimerXML.Tick
 
         _iTimeSinceRefresh += 1
         If _iTimeSinceRefresh < (kmtUtils.ToInt(Me.txtInterval.Text) * 2) Then
@@ -595,7 +595,7 @@ Partial Public Class frmMain
         ClosePorts()
     End Sub
 
-    Private Sub panelReset_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles panelStop.Paint
+    Private Sub panelStop_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles panelStop.Paint
 
     End Sub
 
@@ -767,7 +767,7 @@ Partial Public Class frmMain
 
         ' iBoat is used directly as the array index, so it must be in 0..32. Only a flag is set
         ' here, and the panel repaint waits for the next timer tick.
-        _iStatusLights(iBoat) = c
+        _colStatusLights(iBoat) = c
         Me._bRefreshPanel = True
 
     End Sub

@@ -103,7 +103,7 @@ Partial Public Class frmMain
         panelHoles.Visible = True
         panelHoles.BringToFront()
         ' Direction buttons are configured before each hole is initialised.
-        ConfigureWindBirectionButtons()
+        ConfigureWindDirectionButtons()
         HoleA.myInit()
         HoleB.myInit()
         HoleC.myInit()
@@ -189,10 +189,10 @@ Partial Public Class frmMain
         Dim iSquareY As Integer = panelStatus.Height
         Dim b As New Bitmap(panelStatus.Width, panelStatus.Height)
         Dim g As Graphics = Graphics.FromImage(b)
-        ' Reads entries 1 to 12 of _iStatusLights, so the array must have an upper bound of at
+        ' Reads entries 1 to 12 of _colStatusLights, so the array must have an upper bound of at
         ' least 12; entry 0 is never drawn.
         For i As Integer = 1 To 12
-            Dim bg As Color = _iStatusLights(i)
+            Dim bg As Color = _colStatusLights(i)
             ' Light i starts at i squares from the left, leaving the first square empty. With a
             ' 20-pixel-high panel, light 1 starts at x=20 and light 12 at x=240, each 18 pixels
             ' wide, so all twelve need a panel about 13 heights wide.

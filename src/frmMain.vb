@@ -1,5 +1,5 @@
 Imports System.Threading
-Imports kmt.NMEA0183GPS
+Imports kmt.NmeaGPS
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmMain

@@ -5,7 +5,7 @@ Imports System.Text.RegularExpressions
 Public Class MeterTests
 
     Private Shared Function Lights(f As frmMain) As Color()
-        Return CType(Field(f, "_iStatusLights"), Color())
+        Return CType(Field(f, "_colStatusLights"), Color())
     End Function
 
     <Fact>
