@@ -148,7 +148,7 @@ Public Class frmMainLeader
   ''' RefreshLeaderList reads the list items, so each board must be reloaded into the list just
   ''' before its leaders are taken. The board on screen is loaded again at the end.
   ''' </summary>
-  Private Sub SingleTS1_eNewTotalStationShot() Handles SingleTS1.eNewTotailStationShot, SingleTS2.eNewTotailStationShot
+  Private Sub SingleTS1_eNewTotalStationShot() Handles SingleTS1.eNewTotalStationShot, SingleTS2.eNewTotalStationShot
     RefreshBoard("DrivesMen")
     Dim sMensAsXML As String = RefreshLeaderList("DrivesMen")
     RefreshBoard("DrivesWomen")

@@ -6,7 +6,7 @@ Imports System.IO
 ''' </summary>
 Public Class singleBoat
     Public Event eNewWindReading()
-    Public Event eNewTotailStationShot()
+    Public Event eNewTotalStationShot()
     Public Event eStatusChange(iBoat As Integer, c As Color)
     ''' <summary>
     ''' The handler fills dBrg and dSpd for station iBoat. A negative speed means that station has
@@ -172,8 +172,7 @@ Public Class singleBoat
                     _dAvTotalSpeed /= _iAvSpeedCount
                     _dAvTotalE /= _iAvSpeedCount
                     _dAvTotalN /= _iAvSpeedCount
-                    Dim temp As Double = kmtMaths.GetBearing(0, 0, _dAvTotalE, _dAvTotalN)
-                    Dim dBrgAv As Double = kmtMaths.asDegs(temp)
+                    Dim dBrgAv As Double = kmtMaths.asDegs(kmtMaths.GetBearing(0, 0, _dAvTotalE, _dAvTotalN))
                     Dim sLine As String = DateTime.Now.Hour & "," & DateTime.Now.Minute & "," & _iAvSpeedCount & "," & _dAvTotalSpeed.ToString("0.00") & "," & dBrgAv.ToString("0")
                     kmtUtils.AppendToFile(sFileName, sLine)
                 End If
@@ -218,7 +217,7 @@ Public Class singleBoat
         IsWomen = False ' Default
         Dim sWomenFile As String = _sLogFolder & "\..\Women.csv"
         If Not File.Exists(sWomenFile) Then Return False
-        Dim asLines() As String = File.ReadAllLines((sWomenFile))
+        Dim asLines() As String = File.ReadAllLines(sWomenFile)
         For Each sLine As String In asLines
             Dim sName As String = kmtUtils.getCSVField(1, sLine, ",")
             If sName.ToUpper = sFindName.ToUpper Then
@@ -275,7 +274,7 @@ Public Class singleBoat
         If sNMEA.Contains("$GOLF") Then
             HandleGolfShot(sNMEA)
 
-            RaiseEvent eNewTotailStationShot()
+            RaiseEvent eNewTotalStationShot()
             _iAge = 0
             Exit Sub
         End If
@@ -340,14 +339,14 @@ Public Class singleBoat
     ''' the same day.
     ''' </summary>
     Private Sub StoreMax(ByVal dSpeed As Double)
-        Dim sFile2 As String = mkLogFileName().Replace(".TXT", "max.TXT")
-        kmtUtils.WriteCompleteFile(sFile2, dSpeed.ToString("0"))
+        Dim sMaxFile As String = mkLogFileName().Replace(".TXT", "max.TXT")
+        kmtUtils.WriteCompleteFile(sMaxFile, dSpeed.ToString("0"))
     End Sub
 
     Private Sub RestoreMax()
-        Dim sFile2 As String = mkLogFileName().Replace(".TXT", "max.TXT")
-        If Not File.Exists(sFile2) Then Exit Sub
-        Dim sSpeed As String = kmtUtils.ReadCompleteFile(sFile2)
+        Dim sMaxFile As String = mkLogFileName().Replace(".TXT", "max.TXT")
+        If Not File.Exists(sMaxFile) Then Exit Sub
+        Dim sSpeed As String = kmtUtils.ReadCompleteFile(sMaxFile)
         If sSpeed = "" Then Exit Sub
         _dMaxSpeed = kmtUtils.ToDouble(sSpeed)
         lblMaxSpd.Text = _dMaxSpeed.ToString("0")
@@ -419,7 +418,7 @@ Public Class singleBoat
 
 
 
-    Private Sub txtStroke_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPort.TextChanged
+    Private Sub txtPort_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPort.TextChanged
 
     End Sub
 
