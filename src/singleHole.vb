@@ -77,16 +77,12 @@ Public Class singleHole
     End Sub
 
     Private Function GetHoleSpecificSetting(ByVal sField As String) As String
-        Dim me_name As String = Me.Name
-
         ' Settings are keyed by the control's Name, so each hole instance needs a distinct Name.
-        Return pelritoUtils.GetConfigSetting(me_name & "-" & sField)
+        Return pelritoUtils.GetConfigSetting(Me.Name & "-" & sField)
     End Function
 
     Private Sub SetHoleSpecificSetting(ByVal sField As String, ByVal sValue As String)
-        Dim me_name As String = Me.Name
-
-        pelritoUtils.SetConfigSetting(me_name & "-" & sField, sValue)
+        pelritoUtils.SetConfigSetting(Me.Name & "-" & sField, sValue)
     End Sub
 
     Private Function GetActiveWindSpeed() As Double
@@ -116,8 +112,8 @@ Public Class singleHole
 
         sXML = ""
         Dim iWindValue As Integer = 0
-        Dim iTmp As Integer = 0
-        Dim sTmp As String = ""
+        Dim iLRDist As Integer = 0
+        Dim sLRDir As String = ""
 
         ' Rows are scanned until the first row whose direction is 0 (the unfilled part of the
         ' array). The last matching row wins, and with no match the adjustment stays 0.
@@ -134,8 +130,7 @@ Public Class singleHole
                 Else
                     ' The rounded speed is the column index, so column n holds the correction for
                     ' n mph; the tables allow columns 0 to 75 only.
-                    Dim iCol As Integer = iWindSpeed
-                    iWindValue = _iWindCorrectionArray(iWindDir, iCol)
+                    iWindValue = _iWindCorrectionArray(iWindDir, iWindSpeed)
                 End If
             End If
 
@@ -148,10 +143,9 @@ Public Class singleHole
                 Exit For
             ElseIf (v = _iMasterWindDir) Then
                 If iWindSpeed = 0 Then
-                    iTmp = 0
+                    iLRDist = 0
                 Else
-                    iTmp = iWindSpeed
-                    iTmp = _iWindCorrectionArrayLR(iWindDir, iTmp)
+                    iLRDist = _iWindCorrectionArrayLR(iWindDir, iWindSpeed)
                 End If
             End If
 
@@ -160,30 +154,30 @@ Public Class singleHole
         ' The sign of the table value picks the side, and POSASLEFT flips which side a positive
         ' value means. For example, -3 with _bLeftPos False gives LEFT and a distance of 3.
         If (_bLeftPos) Then
-            sTmp = "LEFT"
-            If (iTmp < 0) Then
-                sTmp = "RIGHT"
+            sLRDir = "LEFT"
+            If (iLRDist < 0) Then
+                sLRDir = "RIGHT"
             End If
         Else
-            sTmp = "RIGHT"
-            If (iTmp < 0) Then
-                sTmp = "LEFT"
+            sLRDir = "RIGHT"
+            If (iLRDist < 0) Then
+                sLRDir = "LEFT"
             End If
         End If
 
-        If (iTmp < 0) Then iTmp = -1 * iTmp
+        If (iLRDist < 0) Then iLRDist = -1 * iLRDist
 
         sXML = sXML & "    <WINDCALCDIRECTION>" & _iMasterWindDir.ToString & "</WINDCALCDIRECTION>" & Environment.NewLine
-        sXML = sXML & "    <ACTUAL-YARDAGE>" & txtWCY.Text.ToString & "</ACTUAL-YARDAGE>" & Environment.NewLine
+        sXML = sXML & "    <ACTUAL-YARDAGE>" & txtWCY.Text & "</ACTUAL-YARDAGE>" & Environment.NewLine
         sXML = sXML & "    <ADJUSTMENT>" & iWindValue.ToString & "</ADJUSTMENT>" & Environment.NewLine
         ' Yardage plus correction, for example 150 + 8 = 158.
         sXML = sXML & "    <NEW-YARDAGE>" & (iWCY + iWindValue).ToString & "</NEW-YARDAGE>" & Environment.NewLine
-        sXML = sXML & "    <LRDIR>" & sTmp & "</LRDIR>" & Environment.NewLine
-        sXML = sXML & "    <LRDIST>" & iTmp.ToString & "</LRDIST>" & Environment.NewLine
+        sXML = sXML & "    <LRDIR>" & sLRDir & "</LRDIR>" & Environment.NewLine
+        sXML = sXML & "    <LRDIST>" & iLRDist.ToString & "</LRDIST>" & Environment.NewLine
 
         lblRelYards.Text = (iWCY + iWindValue).ToString
 
-        lblRelYardsLR.Text = iTmp.ToString & sTmp
+        lblRelYardsLR.Text = iLRDist.ToString & sLRDir
 
         Return sXML
 
@@ -239,66 +233,66 @@ Public Class singleHole
             ' There are 32 bands of about 11 degrees each, and the first band wraps across north
             ' (354 to 359 and 0 to 4), so 360 lands here too. A negative direction matches no band
             ' and leaves the name empty.
-            If iDir >= 354 Or iDir < 5 Then 'Done
+            If iDir >= 354 Or iDir < 5 Then
                 sImageName = "N_ArrowWiggle"
-            ElseIf iDir >= 5 And iDir < 16 Then 'done
+            ElseIf iDir >= 5 And iDir < 16 Then
                 sImageName = "ArrowWiggle_002"
-            ElseIf iDir >= 16 And iDir < 28 Then  'done
+            ElseIf iDir >= 16 And iDir < 28 Then
                 sImageName = "NNE_ArrowWiggle"
-            ElseIf iDir >= 28 And iDir < 39 Then 'done
+            ElseIf iDir >= 28 And iDir < 39 Then
                 sImageName = "ArrowWiggle_004"
             ElseIf iDir >= 39 And iDir < 50 Then
                 sImageName = "NE_ArrowWiggle"
-            ElseIf iDir >= 50 And iDir < 61 Then 'done
+            ElseIf iDir >= 50 And iDir < 61 Then
                 sImageName = "ArrowWiggle_006"
             ElseIf iDir >= 61 And iDir < 73 Then
                 sImageName = "ENE_ArrowWiggle"
-            ElseIf iDir >= 73 And iDir < 84 Then 'done
+            ElseIf iDir >= 73 And iDir < 84 Then
                 sImageName = "ArrowWiggle_008"
             ElseIf iDir >= 84 And iDir < 95 Then
                 sImageName = "E_ArrowWiggle"
-            ElseIf iDir >= 95 And iDir < 106 Then 'done
+            ElseIf iDir >= 95 And iDir < 106 Then
                 sImageName = "ArrowWiggle_010"
             ElseIf iDir >= 106 And iDir < 118 Then
                 sImageName = "ESE_ArrowWiggle"
-            ElseIf iDir >= 118 And iDir < 129 Then 'done
+            ElseIf iDir >= 118 And iDir < 129 Then
                 sImageName = "ArrowWiggle_012"
             ElseIf iDir >= 129 And iDir < 140 Then
                 sImageName = "SE_ArrowWiggle"
-            ElseIf iDir >= 140 And iDir < 151 Then 'done
+            ElseIf iDir >= 140 And iDir < 151 Then
                 sImageName = "ArrowWiggle_014"
             ElseIf iDir >= 151 And iDir < 163 Then
                 sImageName = "SSE_ArrowWiggle"
-            ElseIf iDir >= 163 And iDir < 174 Then 'done
+            ElseIf iDir >= 163 And iDir < 174 Then
                 sImageName = "ArrowWiggle_016"
             ElseIf iDir >= 174 And iDir < 185 Then
                 sImageName = "S_ArrowWiggle"
-            ElseIf iDir >= 185 And iDir < 196 Then 'done
+            ElseIf iDir >= 185 And iDir < 196 Then
                 sImageName = "ArrowWiggle_018"
             ElseIf iDir >= 196 And iDir < 208 Then
                 sImageName = "SSW_ArrowWiggle"
-            ElseIf iDir >= 208 And iDir < 219 Then 'done
+            ElseIf iDir >= 208 And iDir < 219 Then
                 sImageName = "ArrowWiggle_020"
             ElseIf iDir >= 219 And iDir < 230 Then
-                sImageName = "SW_ArrowWiggle_" 'done
+                sImageName = "SW_ArrowWiggle_"
             ElseIf iDir >= 230 And iDir < 241 Then
                 sImageName = "ArrowWiggle_022"
             ElseIf iDir >= 241 And iDir < 253 Then
-                sImageName = "WSW_ArrowWiggle" 'done
+                sImageName = "WSW_ArrowWiggle"
             ElseIf iDir >= 253 And iDir < 264 Then
                 sImageName = "ArrowWiggle_024"
             ElseIf iDir >= 264 And iDir < 275 Then
                 sImageName = "W_ArrowWiggle"
             ElseIf iDir >= 275 And iDir < 286 Then
-                sImageName = "ArrowWiggle_026" 'done
+                sImageName = "ArrowWiggle_026"
             ElseIf iDir >= 286 And iDir < 298 Then
-                sImageName = "WNW_ArrowWiggle" 'done
+                sImageName = "WNW_ArrowWiggle"
             ElseIf iDir >= 298 And iDir < 309 Then
                 sImageName = "ArrowWiggle_028"
             ElseIf iDir >= 309 And iDir < 320 Then
-                sImageName = "NW_ArrowWiggle" 'done
+                sImageName = "NW_ArrowWiggle"
             ElseIf iDir >= 320 And iDir < 331 Then
-                sImageName = "ArrowWiggle_030" 'done
+                sImageName = "ArrowWiggle_030"
             ElseIf iDir >= 331 And iDir < 343 Then
                 sImageName = "NNW_ArrowWiggle"
             ElseIf iDir >= 343 And iDir < 354 Then
@@ -343,23 +337,23 @@ Public Class singleHole
             iOdir = iOdir + 360
         End If
 
-        Dim sOdir As String
-        sOdir = DecideImageFile(iOdir, True)
+        Dim sImageCell As String
+        sImageCell = DecideImageFile(iOdir, True)
 
         Dim sTga As String
         sTga = DecideImageFile(iOdir, False)
 
-        Dim sCheckChar As String = "°"
-        Dim sMyChar As String = "mph"
+        Dim sDirSuffix As String = "°"
+        Dim sSpeedSuffix As String = "mph"
         ' Both suffixes are blanked, so speed and directions go out without units.
-        sCheckChar = ""
-        sMyChar = ""
+        sDirSuffix = ""
+        sSpeedSuffix = ""
 
         sXML = sXML & "  <HOLEA>" & Environment.NewLine
-        sXML = sXML & "    <SPEED>" & _dWindSpeed.ToString("0") & sMyChar & "</SPEED>" & Environment.NewLine
-        sXML = sXML & "    <DIRECTION>" & _dWindBrg.ToString("0") & sCheckChar & "</DIRECTION>" & Environment.NewLine
-        sXML = sXML & "    <OFFSETEDDIRECTION>" & iOdir.ToString & sCheckChar & "</OFFSETEDDIRECTION>" & Environment.NewLine
-        sXML = sXML & "    <IMAGECELL>" & sOdir & "</IMAGECELL>" & Environment.NewLine
+        sXML = sXML & "    <SPEED>" & _dWindSpeed.ToString("0") & sSpeedSuffix & "</SPEED>" & Environment.NewLine
+        sXML = sXML & "    <DIRECTION>" & _dWindBrg.ToString("0") & sDirSuffix & "</DIRECTION>" & Environment.NewLine
+        sXML = sXML & "    <OFFSETEDDIRECTION>" & iOdir.ToString & sDirSuffix & "</OFFSETEDDIRECTION>" & Environment.NewLine
+        sXML = sXML & "    <IMAGECELL>" & sImageCell & "</IMAGECELL>" & Environment.NewLine
         sXML = sXML & "    <HOLENUMBER>" & System.Security.SecurityElement.Escape(txtHoleName.Text) & "</HOLENUMBER>" & Environment.NewLine
         sXML = sXML & "    <HOLESUFFIX>" & System.Security.SecurityElement.Escape(txtHoleSuffix.Text) & "</HOLESUFFIX>" & Environment.NewLine
 
@@ -367,7 +361,7 @@ Public Class singleHole
 
         sXML = sXML & "  </HOLEA>" & Environment.NewLine
 
-        lblRelWind.Text = iOdir.ToString & sCheckChar
+        lblRelWind.Text = iOdir.ToString & sDirSuffix
         ' Rounds to one decimal and drops a trailing zero, so 12.04 shows as 12.
         lblSpeed.Text = CStr(CDbl(_dWindSpeed.ToString("0.0")))
 
@@ -417,11 +411,11 @@ Public Class singleHole
 
     End Sub
 
-    Private Sub TextBox1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHoleSuffix.LostFocus
+    Private Sub txtHoleSuffix_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHoleSuffix.LostFocus
         SetHoleSpecificSetting("HOLESUFFIX", txtHoleSuffix.Text)
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHoleSuffix.TextChanged
+    Private Sub txtHoleSuffix_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHoleSuffix.TextChanged
 
     End Sub
 
