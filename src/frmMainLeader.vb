@@ -63,8 +63,7 @@ Public Class frmMainLeader
   Sub UpdateBoard(iInx As Integer, sValid As String)
     Dim sBoardLog As String = mkLogName(_sBoardtoShow)
     If Not File.Exists(sBoardLog) Then Exit Sub
-    Dim RowList As New List(Of String)
-    RowList = File.ReadAllLines(sBoardLog).ToList
+    Dim RowList As List(Of String) = File.ReadAllLines(sBoardLog).ToList
     Dim sOldRow As String = RowList(iInx)
     If sValid = "V1" Then sOldRow = sOldRow.Replace("V0", "V1")
     If sValid = "V0" Then sOldRow = sOldRow.Replace("V1", "V0")
@@ -92,8 +91,8 @@ Public Class frmMainLeader
   ''' </summary>
   Private Function RefreshBoard(sBoardToShow As String) As String
 
-    Dim sDailyDir As String = mkLogName(sBoardToShow)
-    If Not File.Exists(sDailyDir) Then
+    Dim sBoardLog As String = mkLogName(sBoardToShow)
+    If Not File.Exists(sBoardLog) Then
       cboLeaderBoard.Items.Clear()
       Return ""
     End If
@@ -102,7 +101,7 @@ Public Class frmMainLeader
     ' ItemCheck handler rewrite the log.
     cboLeaderBoard.Enabled = False
     cboLeaderBoard.Items.Clear()
-    Dim DayData() As String = File.ReadAllLines(sDailyDir)
+    Dim DayData() As String = File.ReadAllLines(sBoardLog)
 
     For Each DayRow In DayData
       Dim sValid As String = getCSVField(1, DayRow, ",")
@@ -115,7 +114,7 @@ Public Class frmMainLeader
       Dim et As String = getCSVField(9, DayRow, ",")
       Dim [Type] As String = getCSVField(10, DayRow, ",")
       Dim Size As String = getCSVField(11, DayRow, ",")
-      Dim Claas As String = getCSVField(12, DayRow, ",")
+      Dim [Class] As String = getCSVField(12, DayRow, ",")
       Dim Team As String = getCSVField(13, DayRow, ",")
 
       Dim sBoardRow As String = getCSVField(1, DayRow, "|")
@@ -152,7 +151,7 @@ Public Class frmMainLeader
     RefreshBoard("DrivesMen")
     Dim sMensAsXML As String = RefreshLeaderList("DrivesMen")
     RefreshBoard("DrivesWomen")
-    Dim sWomensAsXML As String = RefreshLeaderList("DrivesWoMen")
+    Dim sWomensAsXML As String = RefreshLeaderList("DrivesWomen")
 
     Dim sAll As String = "<?xml version=""1.0"" encoding=""UTF-8""?>" & Environment.NewLine
     sAll &= " <PINPOINT>" & Environment.NewLine
@@ -180,10 +179,10 @@ Public Class frmMainLeader
     Else ' putt
       ' Feet + inches
       dDist *= 3.28084 ' meter to feet
-      Dim iFeet As Double = Math.Floor(dDist)
-      Dim iInch As Double = Math.Round((dDist - iFeet) * 12, MidpointRounding.AwayFromZero)
-      If iInch = 12 Then iFeet += 1 : iInch = 0
-      Return iFeet.ToString("0") + "'" + iInch.ToString("0") + """"
+      Dim dFeet As Double = Math.Floor(dDist)
+      Dim dInch As Double = Math.Round((dDist - dFeet) * 12, MidpointRounding.AwayFromZero)
+      If dInch = 12 Then dFeet += 1 : dInch = 0
+      Return dFeet.ToString("0") + "'" + dInch.ToString("0") + """"
     End If
   End Function
   ''' <summary>
@@ -192,12 +191,12 @@ Public Class frmMainLeader
   ''' </summary>
   Private Function FindFlag(sFindName As String) As String
 
-    Dim sDailyDir As String = System.IO.Path.GetDirectoryName(txtXML.Text) + "\Players-Teams-Flags.csv"
-    If Not File.Exists(sDailyDir) Then
+    Dim sFlagsFile As String = System.IO.Path.GetDirectoryName(txtXML.Text) + "\Players-Teams-Flags.csv"
+    If Not File.Exists(sFlagsFile) Then
       Return ""
     End If
     Dim sRet As String = ""
-    Dim DayData() As String = File.ReadAllLines(sDailyDir)
+    Dim DayData() As String = File.ReadAllLines(sFlagsFile)
     For Each DayRow In DayData
       Dim sCandidateName As String = getCSVField(1, DayRow, ",")
       If sCandidateName.ToUpper = sFindName.ToUpper Then
@@ -229,21 +228,21 @@ Public Class frmMainLeader
       ranked.Reverse()
     End If
     Dim sXML As String = "  <" + sBoardToShow.ToUpper() + ">" + Environment.NewLine
-    Dim max As Int16 = 6
+    Dim max As Integer = 6
     ' With fewer than six valid shots, only that many PLAYER elements are written. With none, the
     ' board element is empty.
-    If ranked.Count < max Then max = CShort(ranked.Count)
+    If ranked.Count < max Then max = ranked.Count
     lstLeaders.Items.Clear()
     For i As Integer = 0 To max - 1
       sXML &= "   <PLAYER" + (i + 1).ToString + ">" + Environment.NewLine
-      Dim iInx As String = getCSVField(1, ranked(i), "|")
-      Dim s As Object = cboLeaderBoard.Items(ToInt(iInx))
+      Dim sInx As String = getCSVField(1, ranked(i), "|")
+      Dim s As Object = cboLeaderBoard.Items(ToInt(sInx))
       lstLeaders.Items.Add(s)
-      Dim sStroke As Integer = s.LastIndexOf(" ")
-      Dim sDist As String = s.Substring(sStroke + 1).Replace("m", "")
+      Dim iStrokePos As Integer = s.LastIndexOf(" ")
+      Dim sDist As String = s.Substring(iStrokePos + 1).Replace("m", "")
       Dim dDist As Double = ToDouble(sDist)
       ' The name is all text before the last space, which is the stroke field.
-      Dim sName As String = s.Substring(0, sStroke)
+      Dim sName As String = s.Substring(0, iStrokePos)
       sXML += "    <NAME>" + System.Security.SecurityElement.Escape(sName) + "</NAME>" + Environment.NewLine
       sXML += "    <DRIVE>" + NiceDist(dDist) + "</DRIVE>" + Environment.NewLine
       sXML += "    <FLAG>" + System.Security.SecurityElement.Escape(FindFlag(sName)) + "</FLAG>" + Environment.NewLine
