@@ -514,7 +514,6 @@ Public Class singleBoat
             sMsg &= txtTeamName.Text & ":" & iCount & "hrly Summaries produced" & Environment.NewLine
             sw.WriteLine("  </" & txtTeamName.Text & ">")
             sw.WriteLine("</PINPOINT>")
-            sw.Close()
             Return iCount
         End Using
     End Function
@@ -592,7 +591,6 @@ Public Class singleBoat
 
             sw.WriteLine("  </" & txtTeamName.Text & ">")
             sw.WriteLine("</PINPOINT>")
-            sw.Close()
             Return iCount
         End Using
     End Function
